@@ -262,7 +262,7 @@ Public Class Form1
             i = 0
             For Each f In filename
                 If f Like "*.mp3" Or f Like "*.MP3" Or f Like "*.wav" Or f Like "*.WAV" Then
-                    f = f.Substring(f.LastIndexOf("\") + 1)
+                    f = IO.Path.GetFileName(f)
                     ' Apostrophes in file names are stored as "&h039;" and turned back into "'"
                     ' wherever a name is read for playback or display; every lookup of ファイル名 must
                     ' apply the same substitution, or it will miss the stored row.
@@ -713,7 +713,7 @@ Public Class Form1
         i = 0
         For Each filename In filelist
             If filename Like "*.mp3" Or filename Like "*.MP3" Or filename Like "*.wav" Or filename Like "*.WAV" Then
-                filename = filename.Substring(filename.LastIndexOf("\") + 1)
+                filename = IO.Path.GetFileName(filename)
                 ' Same "&h039;" encoding as the single-folder import, so rows added either way
                 ' match each other in the duplicate check and in deletes.
                 filename = filename.Replace("'", "&h039;")
