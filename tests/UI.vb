@@ -89,8 +89,11 @@ Friend Module UI
     ''' <summary>A value of パラメータ.</summary>
     Function Setting(ByVal name As String) As String
         Dim rs As New ADODB.Recordset
-        rs.Open("select 設定値 from パラメータ where 設定内容 = '" & name & "' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
-        Return rs.Fields(0).Value.ToString
+        rs.Open("select 設定内容,設定値 from パラメータ ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
+        Do Until rs.Fields(0).Value.ToString = name
+            rs.MoveNext()
+        Loop
+        Return rs.Fields(1).Value.ToString
     End Function
 
     Sub Store(ByVal name As String, ByVal value As String)
