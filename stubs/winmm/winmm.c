@@ -3,7 +3,6 @@
  * through libsndfile, and keeps the play position by the clock. No sound is played. */
 #include <sndfile.h>
 #include <stdio.h>
-#include <stdlib.h>
 #include <string.h>
 #include <time.h>
 
@@ -36,16 +35,18 @@ static long current(void) {
 static int open_device(const char *command) {
     const char *a = NULL, *s;
     char path[4096];
+    long n;
     SF_INFO info;
     SNDFILE *sf;
     for (s = strstr(command, " alias "); s; s = strstr(s + 1, " alias "))
         a = s;
-    if (!a || a - command - 5 >= (long)sizeof path || strlen(a + 7) >= sizeof alias)
+    n = a ? a - command - 5 : 0; /* the path's length, between "open " and " alias " */
+    if (!a || n >= (long)sizeof path || strlen(a + 7) >= sizeof alias)
         return MCIERR_UNRECOGNIZED_COMMAND;
     if (state != CLOSED)
         return MCIERR_DUPLICATE_ALIAS;
-    memcpy(path, command + 5, a - command - 5);
-    path[a - command - 5] = 0;
+    memcpy(path, command + 5, n);
+    path[n] = 0;
     for (char *c = path; *c; c++)
         if (*c == '\\')
             *c = '/';
