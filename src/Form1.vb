@@ -287,14 +287,14 @@ Public Class Form1
                                             Exit Do
                                         End If
                                     Loop
-                                    sql1 = Mid(f, CInt(mat11) + 1, h - CInt(mat11) - 1)
+                                    sql1 = Mid(f, CInt(mat11) + 1, Math.Max(0, h - CInt(mat11) - 1))
                                     ' Splits the name into header, title and singer. With mat11 =
                                     ' 3, mat21 = "(" and f = "001Song(Artist).mp3" (19
                                     ' characters), h = 8, so sql = "001", sql1 = Mid(f, 4, 4) =
                                     ' "Song" and sql2 = Mid(f, 9, 19 - 8 - 1 - 4) = "Artist". The
                                     ' 4 drops the extension and Len(mat21) drops the closing
                                     ' bracket.
-                                    sql2 = Mid(f, h + 1, Len(f) - h - Len(mat21) - 4)
+                                    sql2 = Mid(f, h + 1, Math.Max(0, Len(f) - h - Len(mat21) - 4))
                                 Else
                                     sql = ""
                                     sql1 = ""
@@ -730,12 +730,12 @@ Public Class Form1
                             Exit Do
                         End If
                     Loop
-                    f2 = Mid(filename, 12, m - 12)
+                    f2 = Mid(filename, 12, Math.Max(0, m - 12))
                     ' Fixed layout: an 11-character header, the title up to "【", and the singer.
                     ' For "01234567890Title【Singer】.mp3" (28 characters), m = 17, so f2 = Mid(12,
                     ' 5) = "Title" and f3 = Mid(18, 28 - 17 - 5) = "Singer"; the 5 drops "】" and
                     ' ".mp3".
-                    f3 = Mid(filename, m + 1, Len(filename) - m - 5)
+                    f3 = Mid(filename, m + 1, Math.Max(0, Len(filename) - m - 5))
                     DB.Execute("insert into データ (フォルダ名,ファイル名,項番,曲名,歌手名,フラグ) values('" & SqlQuote(fd) & "','" & SqlQuote(filename) & "','" & SqlQuote(f1) & "','" & SqlQuote(f2) & "','" & SqlQuote(f3) & "','') ;")
                     i = i + 1
                 End If

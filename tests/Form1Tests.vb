@@ -25,27 +25,27 @@ Public Class Form1Tests
     <Fact>
     Sub AddingAFolderSplitsNamesBySettingsAndSkipsRegisteredFiles()
         UI.Run(Sub(main)
-                   Dim music As String = Folder(1, "001Song(Artist).mp3", "002Other(Band).wav", "readme.txt")
+                   Dim music As String = Folder(1, "001Song(Artist).mp3", "002Other(Band).wav", "003NoBracket.mp3", "readme.txt")
                    mat01 = "true"
                    mat11 = "3"
                    mat21 = "("
                    ChooseFolder(music)
                    main.Button8.PerformClick()
-                   Assert.Equal("2件", main.Label7.Text)
-                   Assert.Equal({"001Song(Artist).mp3|001|Song|Artist", "002Other(Band).wav|002|Other|Band"}, Column("ファイル名 || '|' || 項番 || '|' || 曲名 || '|' || 歌手名"))
+                   Assert.Equal("3件", main.Label7.Text)
+                   Assert.Equal({"001Song(Artist).mp3|001|Song|Artist", "002Other(Band).wav|002|Other|Band", "003NoBracket.mp3|003|NoBracket.mp3|"}, Column("ファイル名 || '|' || 項番 || '|' || 曲名 || '|' || 歌手名"))
                    ChooseFolder(music)
                    main.Button8.PerformClick()
-                   Assert.Equal("2件", main.Label7.Text)
+                   Assert.Equal("3件", main.Label7.Text)
                End Sub)
     End Sub
 
     <Fact>
     Sub BulkAddRegistersTheTreeOnce()
         UI.Run(Sub(main)
-                   Dim root As String = Folder(1, "01-00000001Song One【Singer A】.wav", "notes.txt", "Sub/01-00000002It's Two【Singer B】.WAV") & "\"
-                   Assert.Equal(2, main.getallfiles(root))
+                   Dim root As String = Folder(1, "01-00000001Song One【Singer A】.wav", "notes.txt", "Sub/01-00000002It's Two【Singer B】.WAV", "Sub/plain.wav") & "\"
+                   Assert.Equal(3, main.getallfiles(root))
                    Assert.Equal(0, main.getallfiles(root))
-                   Assert.Equal({"01-00000001Song One【Singer A】.wav|01-00000001|Song One|Singer A", "01-00000002It&h039;s Two【Singer B】.WAV|01-00000002|It&h039;s Two|Singer B"}, Column("ファイル名 || '|' || 項番 || '|' || 曲名 || '|' || 歌手名"))
+                   Assert.Equal({"01-00000001Song One【Singer A】.wav|01-00000001|Song One|Singer A", "01-00000002It&h039;s Two【Singer B】.WAV|01-00000002|It&h039;s Two|Singer B", "plain.wav|plain.wav||"}, Column("ファイル名 || '|' || 項番 || '|' || 曲名 || '|' || 歌手名"))
                End Sub)
     End Sub
 
