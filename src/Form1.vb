@@ -709,7 +709,12 @@ Public Class Form1
         Dim f1, f2, f3, f4 As String
         Dim m, n As Integer
 
-        filelist = IO.Directory.GetFiles(fd)
+        ' A folder that cannot be read, such as a protected system folder, is skipped.
+        Try
+            filelist = IO.Directory.GetFiles(fd)
+        Catch ex As UnauthorizedAccessException
+            Return 0
+        End Try
         i = 0
         For Each filename In filelist
             If filename Like "*.mp3" Or filename Like "*.MP3" Or filename Like "*.wav" Or filename Like "*.WAV" Then
