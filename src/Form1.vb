@@ -349,6 +349,10 @@ Public Class Form1
             ' here.
             param = "open " & foldername & filename & " alias " & aliasName
             If mciSendString(param, Nothing, 0, IntPtr.Zero) <> 0 Then
+                Label2.Text = ""
+                Label3.Text = ""
+                Label4.Text = ""
+                play_stop()
                 Exit Sub
             End If
             jukebox = "play " & aliasName
@@ -427,6 +431,10 @@ Public Class Form1
                 filename = rs.Fields("ファイル名").Value.ToString
                 param = "open " & foldername.Replace("&h039;", "'") & filename.Replace("&h039;", "'") & " alias " & aliasName
                 If mciSendString(param, Nothing, 0, IntPtr.Zero) <> 0 Then
+                    Label2.Text = ""
+                    Label3.Text = ""
+                    Label4.Text = ""
+                    Call play_stop()
                     Exit Sub
                 End If
                 param = "play " & aliasName
@@ -558,6 +566,10 @@ Public Class Form1
                 filename = rs.Fields("ファイル名").Value.ToString
                 param = "open " & foldername.Replace("&h039;", "'") & filename.Replace("&h039;", "'") & " alias " & aliasName
                 If mciSendString(param, Nothing, 0, IntPtr.Zero) <> 0 Then
+                    Label2.Text = ""
+                    Label3.Text = ""
+                    Label4.Text = ""
+                    Call play_stop()
                     Exit Sub
                 End If
                 param = "play " & aliasName

@@ -33,6 +33,10 @@ Public Class Form3
         End If
         jukebox = "open " & foldername & filename & " alias " & aliasName
         If mciSendString(jukebox, Nothing, 0, IntPtr.Zero) <> 0 Then
+            Form1.Label2.Text = ""
+            Form1.Label3.Text = ""
+            Form1.Label4.Text = ""
+            Form1.play_stop()
             Exit Sub
         End If
         jukebox = "play " & aliasName

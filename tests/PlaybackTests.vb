@@ -145,15 +145,33 @@ Public Class PlaybackTests
     End Sub
 
     <Fact>
-    Sub AMissingFileLeavesTheButtonsAsTheyWere()
+    Sub AMissingFileLeavesPlaybackStopped()
         UI.Run(Sub(main)
-                   Dim music As String = Folder(1, "01-00000001gone【x】.wav")
-                   main.getallfiles(music & "\")
-                   IO.File.Delete(music & "/01-00000001gone【x】.wav")
+                   Dim stopped As Action = Sub()
+                                               Assert.True(main.Button1.Enabled)
+                                               Assert.False(main.Button2.Enabled)
+                                               Assert.False(main.Timer1.Enabled)
+                                           End Sub
+                   ThreeTracks(main, 2)
+                   Dim music As String = main.DataGridView1.Rows(0).Cells(1).Value
                    main.Button1.PerformClick()
-                   Assert.True(main.Button1.Enabled)
-                   Assert.False(main.Button2.Enabled)
-                   Assert.False(main.Timer1.Enabled)
+                   main.Button4.PerformClick()
+                   main.Button4.PerformClick()
+                   IO.File.Delete(music & "01-00000002two【x】.wav")
+                   main.Button3.PerformClick()
+                   stopped()
+                   main.Button1.PerformClick()
+                   main.Button4.PerformClick()
+                   stopped()
+                   DoubleClickRow(main.DataGridView1, 1)
+                   stopped()
+                   main.Button6.PerformClick()
+                   DoubleClickRow(WindowsApplication1.My.MyProject.Forms.Form3.DataGridView1, 1)
+                   stopped()
+                   WindowsApplication1.My.MyProject.Forms.Form3.Close()
+                   IO.File.Delete(music & "01-00000001one【x】.wav")
+                   main.Button1.PerformClick()
+                   stopped()
                End Sub)
     End Sub
 End Class
