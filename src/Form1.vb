@@ -223,8 +223,10 @@ Public Class Form1
                 End If
             Loop
         End If
+        rs1.Close()
         rs2.Open("select count(*) from データ ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
         i = rs2.Fields(0).Value
+        rs2.Close()
         Label7.Text = Format(i, "#,##0") & "件"
     End Sub
 
@@ -342,6 +344,7 @@ Public Class Form1
                 mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
                 jukebox = "close " & aliasName
                 mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
+                play_start()
             Else
                 play_start()
             End If

@@ -28,6 +28,7 @@ Public Class Form3
             mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
             jukebox = "close " & aliasName
             mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
+            Form1.play_start()
         Else
             Form1.play_start()
         End If
