@@ -344,10 +344,8 @@ Public Class Form1
                 mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
                 jukebox = "close " & aliasName
                 mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
-                play_start()
-            Else
-                play_start()
             End If
+            play_start()
             ' Grid values already have their apostrophes restored, so no substitution is needed
             ' here.
             param = "open " & foldername & filename & " alias " & aliasName

@@ -28,10 +28,8 @@ Public Class Form3
             mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
             jukebox = "close " & aliasName
             mciSendString(jukebox, Nothing, 0, IntPtr.Zero)
-            Form1.play_start()
-        Else
-            Form1.play_start()
         End If
+        Form1.play_start()
         jukebox = "open " & foldername & filename & " alias " & aliasName
         If mciSendString(jukebox, Nothing, 0, IntPtr.Zero) <> 0 Then
             Form1.Label2.Text = ""
