@@ -186,18 +186,18 @@ Public Class Form1
         y.Open("select * from パラメータ where 設定内容 = 'Jukebox_y' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
         SetDesktopLocation(x.Fields("設定値").Value.ToString, y.Fields("設定値").Value.ToString)
         z.Open("select * from パラメータ where 設定内容 = '正規化' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
-        mat01 = z.Fields("設定値").Value.ToString
+        normalization = z.Fields("設定値").Value.ToString
         ' With the 正規化 setting set to "false", Button6 is hidden and the import does not split
         ' names into fields.
-        If mat01 = "false" Then
+        If normalization = "false" Then
             Button6.Visible = False
         End If
         w.Open("select * from パラメータ where 設定内容 = 'ヘッダ桁数' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
-        mat11 = w.Fields("設定値").Value.ToString
+        headerDigits = w.Fields("設定値").Value.ToString
         w1.Open("select * from パラメータ where 設定内容 = 'カッコ前' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
-        mat21 = w1.Fields("設定値").Value.ToString
+        openBracket = w1.Fields("設定値").Value.ToString
         w2.Open("select * from パラメータ where 設定内容 = 'カッコ後' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
-        mat22 = w2.Fields("設定値").Value.ToString
+        closeBracket = w2.Fields("設定値").Value.ToString
         datainitial()
 
     End Sub
@@ -273,15 +273,15 @@ Public Class Form1
                     ' skipped and not counted.
                     rs.Open("select * from データ where フォルダ名 = '" & SqlQuote(foldername) & "' and ファイル名 = '" & SqlQuote(f) & "' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
                     If rs.EOF = True Then
-                        If mat01 = "true" Then
-                            If CInt(mat11) > 0 Then
-                                sql = Mid(f, 1, mat11)
-                                If mat21 <> "" Then
+                        If normalization = "true" Then
+                            If CInt(headerDigits) > 0 Then
+                                sql = Mid(f, 1, headerDigits)
+                                If openBracket <> "" Then
                                     h = 1
                                     Do
-                                        ' h ends on the first mat21 character or, when there is
+                                        ' h ends on the first openBracket character or, when there is
                                         ' none, one past the last character.
-                                        If Mid(f, h, 1) = mat21 Then
+                                        If Mid(f, h, 1) = openBracket Then
                                             Exit Do
                                         End If
                                         h = h + 1
@@ -289,14 +289,14 @@ Public Class Form1
                                             Exit Do
                                         End If
                                     Loop
-                                    sql1 = Mid(f, CInt(mat11) + 1, Math.Max(0, h - CInt(mat11) - 1))
-                                    ' Splits the name into header, title and singer. With mat11 =
-                                    ' 3, mat21 = "(" and f = "001Song(Artist).mp3" (19
+                                    sql1 = Mid(f, CInt(headerDigits) + 1, Math.Max(0, h - CInt(headerDigits) - 1))
+                                    ' Splits the name into header, title and singer. With headerDigits =
+                                    ' 3, openBracket = "(" and f = "001Song(Artist).mp3" (19
                                     ' characters), h = 8, so sql = "001", sql1 = Mid(f, 4, 4) =
                                     ' "Song" and sql2 = Mid(f, 9, 19 - 8 - 1 - 4) = "Artist". The
-                                    ' 4 drops the extension and Len(mat21) drops the closing
+                                    ' 4 drops the extension and Len(openBracket) drops the closing
                                     ' bracket.
-                                    sql2 = Mid(f, h + 1, Math.Max(0, Len(f) - h - Len(mat21) - 4))
+                                    sql2 = Mid(f, h + 1, Math.Max(0, Len(f) - h - Len(openBracket) - 4))
                                 Else
                                     sql = ""
                                     sql1 = ""

@@ -21,16 +21,16 @@ Public Class Form2
     ''ボタン１　イベント（保存）
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim cmd As New ADODB.Command
-        mat01 = IIf(CheckBox1.Checked, "true", "false")
-        mat11 = NumericUpDown1.Value.ToString
-        mat21 = TextBox1.Text
-        mat22 = TextBox2.Text
+        normalization = IIf(CheckBox1.Checked, "true", "false")
+        headerDigits = NumericUpDown1.Value.ToString
+        openBracket = TextBox1.Text
+        closeBracket = TextBox2.Text
         cmd.ActiveConnection = DB
         cmd.CommandText = "update パラメータ set 設定値 = ? where 設定内容 = ? ;"
-        cmd.Execute(, New Object() {mat01, "正規化"})
-        cmd.Execute(, New Object() {mat11, "ヘッダ桁数"})
-        cmd.Execute(, New Object() {mat21, "カッコ前"})
-        cmd.Execute(, New Object() {mat22, "カッコ後"})
+        cmd.Execute(, New Object() {normalization, "正規化"})
+        cmd.Execute(, New Object() {headerDigits, "ヘッダ桁数"})
+        cmd.Execute(, New Object() {openBracket, "カッコ前"})
+        cmd.Execute(, New Object() {closeBracket, "カッコ後"})
         ' Form1_Load と同じく、正規化が "false" ならＤＢリストを隠す
         Form1.Button6.Visible = CheckBox1.Checked
     End Sub

@@ -4,7 +4,7 @@ Module Module1
     ''再生コマンドの MCI エイリアス
     Public aliasName As String = "jukebox"
     ''設定値（正規化, ヘッダ桁数, カッコ前, カッコ後）
-    Public mat01, mat11, mat21, mat22 As String
+    Public normalization, headerDigits, openBracket, closeBracket As String
 
     Public Declare Auto Function mciSendString Lib "winmm.dll" (ByVal lpszCommand As String, ByVal lpszReturnString As System.Text.StringBuilder, ByVal cchReturn As Integer, ByVal hwndCallback As IntPtr) As Integer
 End Module

@@ -26,9 +26,9 @@ Public Class Form1Tests
     Sub AddingAFolderSplitsNamesBySettingsAndSkipsRegisteredFiles()
         UI.Run(Sub(main)
                    Dim music As String = Folder(1, "001Song(Artist).mp3", "002Other(Band).wav", "003NoBracket.mp3", "readme.txt")
-                   mat01 = "true"
-                   mat11 = "3"
-                   mat21 = "("
+                   normalization = "true"
+                   headerDigits = "3"
+                   openBracket = "("
                    ChooseFolder(music)
                    main.Button8.PerformClick()
                    Assert.Equal("3件", main.Label7.Text)

@@ -12,7 +12,7 @@ Public Class Form2Tests
                    settings.TextBox2.Text = ")"
                    settings.Button1.PerformClick()
                    Assert.Equal({"false", "3", "(", ")"}, {Setting("正規化"), Setting("ヘッダ桁数"), Setting("カッコ前"), Setting("カッコ後")})
-                   Assert.Equal({"false", "3", "(", ")"}, {mat01, mat11, mat21, mat22})
+                   Assert.Equal({"false", "3", "(", ")"}, {normalization, headerDigits, openBracket, closeBracket})
                    Assert.False(main.Button6.Visible)
                    settings.CheckBox1.Checked = True
                    settings.NumericUpDown1.Value = 11
