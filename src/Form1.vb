@@ -242,7 +242,7 @@ Public Class Form1
         Dim i As Integer
         Dim result As DialogResult
         Dim foldername As String
-        Dim sql, sql1, sql2 As String
+        Dim itemNumber, title, singer As String
         Dim filename As String()
         Dim f As String
         Dim g, h As Integer
@@ -275,7 +275,7 @@ Public Class Form1
                     If rs.EOF = True Then
                         If normalization = "true" Then
                             If CInt(headerDigits) > 0 Then
-                                sql = Mid(f, 1, headerDigits)
+                                itemNumber = Mid(f, 1, headerDigits)
                                 If openBracket <> "" Then
                                     h = 1
                                     Do
@@ -289,27 +289,27 @@ Public Class Form1
                                             Exit Do
                                         End If
                                     Loop
-                                    sql1 = Mid(f, CInt(headerDigits) + 1, Math.Max(0, h - CInt(headerDigits) - 1))
+                                    title = Mid(f, CInt(headerDigits) + 1, Math.Max(0, h - CInt(headerDigits) - 1))
                                     ' Splits the name into header, title and singer. With headerDigits =
                                     ' 3, openBracket = "(" and f = "001Song(Artist).mp3" (19
-                                    ' characters), h = 8, so sql = "001", sql1 = Mid(f, 4, 4) =
-                                    ' "Song" and sql2 = Mid(f, 9, 19 - 8 - 1 - 4) = "Artist". The
+                                    ' characters), h = 8, so itemNumber = "001", title = Mid(f, 4, 4) =
+                                    ' "Song" and singer = Mid(f, 9, 19 - 8 - 1 - 4) = "Artist". The
                                     ' 4 drops the extension and Len(openBracket) drops the closing
                                     ' bracket.
-                                    sql2 = Mid(f, h + 1, Math.Max(0, Len(f) - h - Len(openBracket) - 4))
+                                    singer = Mid(f, h + 1, Math.Max(0, Len(f) - h - Len(openBracket) - 4))
                                 Else
-                                    sql = ""
-                                    sql1 = ""
-                                    sql2 = ""
+                                    itemNumber = ""
+                                    title = ""
+                                    singer = ""
                                 End If
                             End If
                         Else
-                            sql = ""
-                            sql1 = ""
-                            sql2 = ""
+                            itemNumber = ""
+                            title = ""
+                            singer = ""
                         End If
                         ' フラグ is always inserted empty.
-                        DB.Execute("insert into データ (フォルダ名,ファイル名,項番,曲名,歌手名,フラグ) values('" & SqlQuote(foldername) & "','" & SqlQuote(f) & "','" & SqlQuote(sql) & "','" & SqlQuote(sql1) & "','" & SqlQuote(sql2) & "','') ;")
+                        DB.Execute("insert into データ (フォルダ名,ファイル名,項番,曲名,歌手名,フラグ) values('" & SqlQuote(foldername) & "','" & SqlQuote(f) & "','" & SqlQuote(itemNumber) & "','" & SqlQuote(title) & "','" & SqlQuote(singer) & "','') ;")
                         i = i + 1
                     End If
                     ' The same Recordset is reopened for every file, and ADO will not open one
@@ -719,7 +719,7 @@ Public Class Form1
         Dim folders, filelist As String()
         Dim filename As String
         Dim rs1 As New ADODB.Recordset
-        Dim f1, f2, f3, f4 As String
+        Dim itemNumber, title, singer, f4 As String
         Dim m, n As Integer
 
         ' A folder that cannot be read, such as a protected system folder, is skipped.
@@ -737,7 +737,7 @@ Public Class Form1
                 filename = filename.Replace("'", "&h039;")
                 rs1.Open("select * from データ where フォルダ名 = '" & SqlQuote(fd) & "' and ファイル名 = '" & SqlQuote(filename) & "' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
                 If rs1.EOF = True Then
-                    f1 = Mid(filename, 1, 11)
+                    itemNumber = Mid(filename, 1, 11)
                     m = 1
                     Do
                         If Mid(filename, m, 1) = "【" Then
@@ -748,13 +748,13 @@ Public Class Form1
                             Exit Do
                         End If
                     Loop
-                    f2 = Mid(filename, 12, Math.Max(0, m - 12))
+                    title = Mid(filename, 12, Math.Max(0, m - 12))
                     ' Fixed layout: an 11-character header, the title up to "【", and the singer.
-                    ' For "01234567890Title【Singer】.mp3" (28 characters), m = 17, so f2 = Mid(12,
-                    ' 5) = "Title" and f3 = Mid(18, 28 - 17 - 5) = "Singer"; the 5 drops "】" and
+                    ' For "01234567890Title【Singer】.mp3" (28 characters), m = 17, so title = Mid(12,
+                    ' 5) = "Title" and singer = Mid(18, 28 - 17 - 5) = "Singer"; the 5 drops "】" and
                     ' ".mp3".
-                    f3 = Mid(filename, m + 1, Math.Max(0, Len(filename) - m - 5))
-                    DB.Execute("insert into データ (フォルダ名,ファイル名,項番,曲名,歌手名,フラグ) values('" & SqlQuote(fd) & "','" & SqlQuote(filename) & "','" & SqlQuote(f1) & "','" & SqlQuote(f2) & "','" & SqlQuote(f3) & "','') ;")
+                    singer = Mid(filename, m + 1, Math.Max(0, Len(filename) - m - 5))
+                    DB.Execute("insert into データ (フォルダ名,ファイル名,項番,曲名,歌手名,フラグ) values('" & SqlQuote(fd) & "','" & SqlQuote(filename) & "','" & SqlQuote(itemNumber) & "','" & SqlQuote(title) & "','" & SqlQuote(singer) & "','') ;")
                     i = i + 1
                 End If
                 rs1.Close()
