@@ -6,13 +6,12 @@ Public Class Form1
         ' track is started; otherwise the paused track is resumed.
         If Button2.Enabled = False Then
             '音楽実行
-            Dim sql As String
             Dim rs As New ADODB.Recordset
             ' Ascending ID order makes the first row the lowest ID, which the next and previous
             ' buttons continue from via Label9.
             rs.Open("select ID,フォルダ名,ファイル名 from データ order by ID asc ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
             If rs.EOF = False Then
-                Dim folderName, fileName, aa, bb As String
+                Dim folderName, fileName As String
                 If CheckBox1.Checked = True Then
                     Dim rs1 As New ADODB.Recordset
                     rs1.Open("select count(*) from データ ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
@@ -245,7 +244,7 @@ Public Class Form1
         Dim itemNumber, title, singer As String
         Dim filename As String()
         Dim f As String
-        Dim g, h As Integer
+        Dim h As Integer
 
         Dim dlg As New FolderBrowserDialog
         dlg.Description = "追加読込する音楽ファイルのあるフォルダを指定してください。"
@@ -326,7 +325,7 @@ Public Class Form1
     ''データグリッドビュー１　イベント
     Private Sub DataGridView1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.DoubleClick
         Dim filename, foldername As String
-        Dim rs1, rs2 As New ADODB.Recordset
+        Dim rs1 As New ADODB.Recordset
         Dim i As Integer
         Dim param As String
         Dim jukebox As String
@@ -687,7 +686,6 @@ Public Class Form1
 
     ''ボタン７　イベント
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        Dim rs1 As New ADODB.Recordset
         Dim result As DialogResult
         Dim rootfolder As String
         Dim i As Integer
@@ -714,12 +712,12 @@ Public Class Form1
     ''' inserted across the whole tree.
     ''' </summary>
     Function getallfiles(ByVal fd As String) As Integer
-        Dim i, j As Integer
-        Dim s, x As String
+        Dim i As Integer
+        Dim s As String
         Dim folders, filelist As String()
         Dim filename As String
         Dim rs1 As New ADODB.Recordset
-        Dim itemNumber, title, singer, f4 As String
+        Dim itemNumber, title, singer As String
         Dim m, n As Integer
 
         ' A folder that cannot be read, such as a protected system folder, is skipped.
