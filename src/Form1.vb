@@ -15,13 +15,13 @@ Public Class Form1
                 If CheckBox1.Checked = True Then
                     Dim rs1 As New ADODB.Recordset
                     rs1.Open("select count(*) from データ ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
-                    Dim bb1 As Integer = rs1.Fields(0).Value              'recordset(0)
+                    Dim skip As Integer = rs1.Fields(0).Value              'recordset(0)
                     ' Rnd() is in [0, 1), so the skip count runs from 0 to count - 1 and always
                     ' lands on an existing row. With 5 rows it skips 0 to 4. The cursor is
                     ' forward-only, so MoveNext is the only way to get there.
-                    bb1 = Int(Rnd() * bb1)
+                    skip = Int(Rnd() * skip)
                     Dim i As Integer
-                    For i = 1 To bb1
+                    For i = 1 To skip
                         rs.MoveNext()
                     Next
                 End If
@@ -105,35 +105,35 @@ Public Class Form1
 
     ''タイマー１　イベント
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim aa As System.Text.StringBuilder = New System.Text.StringBuilder()
-        Dim bb, cc As String
-        mciSendString("status " & aliasName & " position", aa, 256, 0)
+        Dim status As System.Text.StringBuilder = New System.Text.StringBuilder()
+        Dim minutes, seconds As String
+        mciSendString("status " & aliasName & " position", status, 256, 0)
         ' MCI reports milliseconds; this truncates to whole seconds, so 125400 becomes 125, shown
         ' as "02:05".
-        cc = Int(Int(aa.ToString) / 1000)
-        TrackBar1.Value = cc
-        bb = Int(cc / 60)
+        seconds = Int(Int(status.ToString) / 1000)
+        TrackBar1.Value = seconds
+        minutes = Int(seconds / 60)
         ' Pads to two digits only; 100 minutes or more shows three.
-        If Len(bb) = 1 Then
-            bb = "0" & bb
+        If Len(minutes) = 1 Then
+            minutes = "0" & minutes
         End If
-        cc = CInt(cc) Mod 60
-        If Len(cc) = 1 Then
-            cc = "0" & cc
+        seconds = CInt(seconds) Mod 60
+        If Len(seconds) = 1 Then
+            seconds = "0" & seconds
         End If
-        Label3.Text = bb & ":" & cc
-        mciSendString("status " & aliasName & " length", aa, 256, 0)
-        cc = Int(Int(aa.ToString) / 1000)
-        TrackBar1.Maximum = cc
-        bb = Int(cc / 60)
-        If Len(bb) = 1 Then
-            bb = "0" & bb
+        Label3.Text = minutes & ":" & seconds
+        mciSendString("status " & aliasName & " length", status, 256, 0)
+        seconds = Int(Int(status.ToString) / 1000)
+        TrackBar1.Maximum = seconds
+        minutes = Int(seconds / 60)
+        If Len(minutes) = 1 Then
+            minutes = "0" & minutes
         End If
-        cc = CInt(cc) Mod 60
-        If Len(cc) = 1 Then
-            cc = "0" & cc
+        seconds = CInt(seconds) Mod 60
+        If Len(seconds) = 1 Then
+            seconds = "0" & seconds
         End If
-        Label4.Text = bb & ":" & cc
+        Label4.Text = minutes & ":" & seconds
         ' The track is treated as finished when the shown position equals the shown length. That
         ' only holds to the second, and the 500 ms timer ticks twice per second, so the match is
         ' caught before MCI stops at the end.
@@ -177,10 +177,10 @@ Public Class Form1
         Dim w1 As New ADODB.Recordset
         Dim w2 As New ADODB.Recordset
         'データベーオープン
-        Dim aa As String
+        Dim exeFolder As String
         ' data.mdb is expected beside the executable, not in the working directory.
-        aa = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location) & "\"
-        DB.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & aa & "data.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
+        exeFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location) & "\"
+        DB.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & exeFolder & "data.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
         x.Open("select * from パラメータ where 設定内容 = 'Jukebox_x' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
         y.Open("select * from パラメータ where 設定内容 = 'Jukebox_y' ;", DB, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
         SetDesktopLocation(x.Fields("設定値").Value.ToString, y.Fields("設定値").Value.ToString)
