@@ -107,7 +107,7 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim status As System.Text.StringBuilder = New System.Text.StringBuilder()
         Dim minutes, seconds As String
-        mciSendString("status " & aliasName & " position", status, 256, 0)
+        mciSendString("status " & aliasName & " position", status, 256, IntPtr.Zero)
         ' MCI reports milliseconds; this truncates to whole seconds, so 125400 becomes 125, shown
         ' as "02:05".
         seconds = Int(Int(status.ToString) / 1000)
@@ -122,7 +122,7 @@ Public Class Form1
             seconds = "0" & seconds
         End If
         Label3.Text = minutes & ":" & seconds
-        mciSendString("status " & aliasName & " length", status, 256, 0)
+        mciSendString("status " & aliasName & " length", status, 256, IntPtr.Zero)
         seconds = Int(Int(status.ToString) / 1000)
         TrackBar1.Maximum = seconds
         minutes = Int(seconds / 60)
@@ -151,9 +151,9 @@ Public Class Form1
         jikan = TrackBar1.Value * 1000
         ' A seek leaves the device stopped, so play is sent again to continue from the new
         ' position.
-        mciSendString("seek " & aliasName & " to " & jikan, Nothing, 0, 0)
+        mciSendString("seek " & aliasName & " to " & jikan, Nothing, 0, IntPtr.Zero)
         '取得した再生位置で再生を再開します。
-        mciSendString("play " & aliasName, Nothing, 0, 0)
+        mciSendString("play " & aliasName, Nothing, 0, IntPtr.Zero)
     End Sub
 
     '終了時点の位置情報を保存する
